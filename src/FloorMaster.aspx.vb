@@ -6,18 +6,6 @@ Imports System.Web
 Public Class HK_FloorMaster
     Inherits System.Web.UI.Page
 
-    Protected WithEvents ScriptManager2 As Global.System.Web.UI.ScriptManager
-    Protected WithEvents titile As Global.System.Web.UI.HtmlControls.HtmlGenericControl
-    Protected WithEvents UpdateProgess1 As Global.System.Web.UI.UpdateProgress
-    Protected WithEvents txtFloorName As Global.System.Web.UI.HtmlControls.HtmlInputText
-    Protected WithEvents hidFllorCode As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-    Protected WithEvents btnSearch As Global.System.Web.UI.HtmlControls.HtmlButton
-    Protected WithEvents grdFloor As Global.System.Web.UI.WebControls.GridView
-    Protected WithEvents btnSave As Global.System.Web.UI.HtmlControls.HtmlInputButton
-    Protected WithEvents btnCancel As Global.System.Web.UI.HtmlControls.HtmlButton
-    Protected WithEvents UpdatePanel1 As Global.System.Web.UI.UpdatePanel
-    Protected WithEvents SummaryDiv As Global.System.Web.UI.HtmlControls.HtmlGenericControl
-    Protected WithEvents form1 As Global.System.Web.UI.HtmlControls.HtmlForm
 
     Private _hkBLL As Cylaza.Sysatro.CAS.Domain.HouseKeepingBLL
     Private _florDto As Cylaza.Sysatro.CAS.Core.FlorrMasterDto
@@ -137,7 +125,7 @@ Public Class HK_FloorMaster
 
             If _flname.Value.Trim.Length > 0 Then
 
-                _florDto.sFloorName = (_flname.Value.Trim.ToUpper).Replace("'", "''")
+                _florDto.sFloorName = (_flname.Value.Trim.ToUpper)
                 _florDto.sFlorCode = (_hidFlcode.Value.Trim)
 
                 Updated = _hkBLL.saveEditFloor(_florDto, "E")

@@ -1,5 +1,4 @@
-Namespace ASP
-Partial Public Class hk_floormaster_aspx
+Partial Public Class HK_FloorMaster
 
     '''<summary>
     '''ScriptManager2 control.
@@ -109,4 +108,3 @@ Partial Public Class hk_floormaster_aspx
     '''</remarks>
     Protected WithEvents form1 As Global.System.Web.UI.HtmlControls.HtmlForm
 End Class
-End Namespace
