@@ -18,19 +18,23 @@ Public Class FloorMasterTests
         Return Client.GetStringAsync(PageUrl).Result
     End Function
 
-    ' Posts the hidden and text inputs of the last response, as a browser does, with the given fields on top.
-    Private Shared Function Post(ByVal html As String, ByVal ParamArray fields As String()) As String
-        Dim form As New Dictionary(Of String, String)
+    ' The hidden and text inputs of the last response, as a browser posts them, with the given fields on top.
+    Private Shared Function Form(ByVal html As String, ByVal fields As String()) As FormUrlEncodedContent
+        Dim values As New Dictionary(Of String, String)
         For Each input As Match In Regex.Matches(html, "<input [^>]*>")
             Dim name As Match = Regex.Match(input.Value, " name=""([^""]+)""")
             If name.Success AndAlso Regex.IsMatch(input.Value, " type=""(hidden|text)""") Then
-                form(name.Groups(1).Value) = WebUtility.HtmlDecode(Regex.Match(input.Value, " value=""([^""]*)""").Groups(1).Value)
+                values(name.Groups(1).Value) = WebUtility.HtmlDecode(Regex.Match(input.Value, " value=""([^""]*)""").Groups(1).Value)
             End If
         Next
         For i As Integer = 0 To fields.Length - 1 Step 2
-            form(fields(i)) = fields(i + 1)
+            values(fields(i)) = fields(i + 1)
         Next
-        Dim answer As HttpResponseMessage = Client.PostAsync(PageUrl, New FormUrlEncodedContent(form)).Result
+        Return New FormUrlEncodedContent(values)
+    End Function
+
+    Private Shared Function Post(ByVal html As String, ByVal ParamArray fields As String()) As String
+        Dim answer As HttpResponseMessage = Client.PostAsync(PageUrl, Form(html, fields)).Result
         Dim text As String = answer.Content.ReadAsStringAsync().Result
         Assert.True(answer.IsSuccessStatusCode, text)
         Return text
@@ -89,23 +93,14 @@ Public Class FloorMasterTests
         Dim name As String = UniqueName("add")
         Dim request As New HttpRequestMessage(HttpMethod.Post, PageUrl)
         request.Headers.Add("X-MicrosoftAjax", "Delta=true")
-        Dim form As New Dictionary(Of String, String)
-        Dim html As String = OpenPage()
-        For Each hidden As Match In Regex.Matches(html, "<input type=""hidden"" name=""(\w+)"" id=""\w+"" value=""([^""]*)""")
-            form(hidden.Groups(1).Value) = WebUtility.HtmlDecode(hidden.Groups(2).Value)
-        Next
-        form("ScriptManager2") = "UpdatePanel1|btnSave"
-        form("__EVENTTARGET") = "btnSave"
-        form("__ASYNCPOST") = "true"
-        form("txtFloorName") = name
-        request.Content = New FormUrlEncodedContent(form)
+        request.Content = Form(OpenPage(), {"ScriptManager2", "UpdatePanel1|btnSave", "__EVENTTARGET", "btnSave", "__ASYNCPOST", "true", "txtFloorName", name})
         Dim delta As String = Client.SendAsync(request).Result.Content.ReadAsStringAsync().Result
         Assert.Matches("\|scriptBlock\|ScriptContentNoTags\|ShowSuccess\(\);\|", delta)
         Assert.Equal({name.ToUpper()}, Floors(Search(name)))
     End Sub
 
     <Fact>
-    Public Sub Add_WithAnEmptyName_WarnsAndSavesNothing()
+    Public Sub Add_WithAnEmptyName_WarnsInsteadOfSaving()
         Dim html As String = Save("   ")
         Assert.Contains("ShowError('Warning','Must Enter Floor Name.....');", html)
         Assert.DoesNotContain("ShowSuccess();", html)
@@ -114,10 +109,11 @@ Public Class FloorMasterTests
     <Fact>
     Public Sub Add_WithANameTooLongForTheTable_FailsAndLogsTheError()
         Dim name As String = UniqueName("long") & New String("x"c, 40)
+        Dim logged As Integer = If(File.Exists(LogFile), File.ReadAllText(LogFile).Length, 0)
         Dim html As String = Save(name)
         Assert.Contains("ShowError('Error','Failed to Save Floor.');", html)
         Assert.Empty(Floors(Search(name)))
-        Assert.Matches("Method : btnSave_ServerClick , Exception: Data too long", File.ReadAllText(LogFile))
+        Assert.Matches("Method : btnSave_ServerClick , Exception: Data too long", File.ReadAllText(LogFile).Substring(logged))
     End Sub
 
     ' Searches for a new floor and opens its edit box, the first row's.
