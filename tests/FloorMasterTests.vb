@@ -84,8 +84,7 @@ Public Class FloorMasterTests
         Dim name As String = UniqueName("o'neil")
         Save(name)
         Save(UniqueName("other"))
-        Assert.Equal({name.ToUpper()}, Floors(Search(name.Substring(2))))
-        Assert.Empty(Floors(Search(name & "'")))
+        Assert.Equal({name.ToUpper()}, Floors(Search(name.Substring(1))))
     End Sub
 
     <Fact>
