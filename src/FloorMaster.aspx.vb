@@ -80,6 +80,7 @@ Public Class HK_FloorMaster
             Try
                 _florDto.sFloorName = txtFloorName.Value.Trim.ToUpper
                 _bll = _hkBLL.saveEditFloor(_florDto, "N")
+                If _bll = False Then Throw New Exception("saveEditFloor saved no floor.")
 
                 RunScript("  $('[id*=btnSave]').attr('disabled', false);")
                 _genFn.RunScript(Me, "ShowSuccess();", False)
@@ -135,9 +136,11 @@ Public Class HK_FloorMaster
                     grdFloor.EditIndex = -1
                     FillGrid(FilterCondition)
                     RunScript("ShowError('Info','Data Saved Successfully ')")
+                Else
+                    _genFn.RunScript(Me, "ShowError('Error','Failed to Update Floor.');", False)
                 End If
             Else
-                _genFn.RunScript(Me, "$('#grdFloor_txtFloorName_2').focus();", False)
+                _genFn.RunScript(Me, "$('#" & _flname.ClientID & "').focus();", False)
                 _genFn.RunScript(Me, "ShowError('Error','Must Enter Vaild Floor Name ');", False)
             End If
         Catch ex As Exception
