@@ -9,7 +9,7 @@ Public Class HK_FloorMaster
 
     Private _hkBLL As Cylaza.Sysatro.CAS.Domain.HouseKeepingBLL
     Private _florDto As Cylaza.Sysatro.CAS.Core.FlorrMasterDto
-    Private _bll As Boolean = False
+    Private _saved As Boolean = False
     Private _genFn As New GenFunction
 
     Protected Sub Page_Load(sender As Object, e As System.EventArgs) Handles Me.Load
@@ -79,8 +79,8 @@ Public Class HK_FloorMaster
         If txtFloorName.Value.Trim.Length > 0 Then
             Try
                 _florDto.sFloorName = txtFloorName.Value.Trim.ToUpper
-                _bll = _hkBLL.saveEditFloor(_florDto, "N")
-                If _bll = False Then Throw New Exception("saveEditFloor saved no floor.")
+                _saved = _hkBLL.saveEditFloor(_florDto, "N")
+                If _saved = False Then Throw New Exception("saveEditFloor saved no floor.")
 
                 RunScript("  $('[id*=btnSave]').attr('disabled', false);")
                 _genFn.RunScript(Me, "ShowSuccess();", False)
