@@ -43,8 +43,7 @@ Public Class HK_FloorMaster
 
     Private Sub FillGrid(Optional ByVal _filtr As String = "")
         _hkBLL = New Cylaza.Sysatro.CAS.Domain.HouseKeepingBLL
-        Dim _dt As New DataTable
-        _dt = _hkBLL.GetFloor(_filtr)
+        Dim _dt As DataTable = _hkBLL.GetFloor(_filtr)
         With grdFloor
             If _dt.Rows.Count > 0 Then
                 .DataSource = _dt
@@ -126,8 +125,8 @@ Public Class HK_FloorMaster
 
             If _flname.Value.Trim.Length > 0 Then
 
-                _florDto.sFloorName = (_flname.Value.Trim.ToUpper)
-                _florDto.sFlorCode = (_hidFlcode.Value.Trim)
+                _florDto.sFloorName = _flname.Value.Trim.ToUpper
+                _florDto.sFlorCode = _hidFlcode.Value.Trim
 
                 Updated = _hkBLL.saveEditFloor(_florDto, "E")
 
